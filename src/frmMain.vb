@@ -19,7 +19,7 @@ Public Class frmMain
         Call LoadFileTypes()
         Call Log("Started at: " & FormatDateTime(Now, DateFormat.GeneralDate), False)
 
-        If (My.Settings.RegistrationKey <> "REGISTRATION_KEY_PLACEHOLDER") Then
+        If (My.Settings.RegistrationKey <> "REGISTRATION-KEY-PLACEHOLDER") Then
             frmRegister.ShowDialog()
         End If
 
@@ -42,6 +42,11 @@ Public Class frmMain
         SevenZip.SevenZipExtractor.SetLibraryPath(String.Format("{0}7z.dll", AppPath))
         Call SetCaption()
         Call ApplyOptions()
+
+        ' An archive opened through its association comes as a command-line argument.
+        For Each strArgument As String In My.Application.CommandLineArgs
+            Call AddArchive(strArgument)
+        Next
     End Sub
 
     Private Sub frmMain_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
@@ -354,7 +359,7 @@ Public Class frmMain
                     DoExtractAll = True
                 Next
             Else
-                For Each Item In ltvFiles.Items
+                For Each Item In New ArrayList(ltvFiles.Items)
                     Call ExtractArchive(Item, destPath)
                     DoExtractAll = True
                 Next
@@ -382,7 +387,7 @@ Public Class frmMain
                 DoExtractAll = True
             Next
         Else
-            For Each Item In ltvFiles.Items
+            For Each Item In New ArrayList(ltvFiles.Items)
                 Call ExtractArchive(Item, Item.SubItems(2).Text & _
                 IIf(Item.SubItems(2).Text.EndsWith("\"), "", "\") & Item.SubItems(0).Text)
                 DoExtractAll = True
@@ -402,7 +407,7 @@ Public Class frmMain
                 DoExtractAll = True
             Next
         Else
-            For Each Item In ltvFiles.Items
+            For Each Item In New ArrayList(ltvFiles.Items)
                 Call ExtractArchive(Item, Item.SubItems(2).Text)
                 DoExtractAll = True
             Next
@@ -451,8 +456,9 @@ Public Class frmMain
         Log("Latest Version: " & strLatestVersion, False)
 
         ' A manual check always opens the update form. At startup it opens only when the stored
-        ' latest version compares greater than the current one as text.
-        If (Not StartUp) Or My.Settings.LatestVersion > My.Application.Info.Version.ToString Then
+        ' latest version parses as a version newer than the current one, as frmUpdate decides.
+        Dim latestVersion As Version = Nothing
+        If (Not StartUp) OrElse (Version.TryParse(My.Settings.LatestVersion, latestVersion) AndAlso latestVersion > My.Application.Info.Version) Then
             frmUpdate.TopMost = Me.TopMost
             frmUpdate.Opacity = Me.Opacity
             frmUpdate.ShowDialog()
@@ -532,8 +538,8 @@ ErrHandler:
         FileType = FileTypes.Item(strFileExtension)
 
         If Not FileType Is Nothing Then
-            strFilePath = strFileFullName.Substring(0, strFileFullName.LastIndexOf("\"))
-            strFileName = strFileFullName.Substring(strFileFullName.LastIndexOf("\") + 1)
+            strFilePath = strFileFullName.Substring(0, strFileFullName.LastIndexOf(Path.DirectorySeparatorChar))
+            strFileName = strFileFullName.Substring(strFileFullName.LastIndexOf(Path.DirectorySeparatorChar) + 1)
             ' The shown name stops at the first dot, so "foo.tar.gz" is listed as "foo".
             ' ExtractToFolder uses this name as the folder.
             strFileName = strFileName.Substring(0, strFileName.IndexOf("."))
