@@ -5,15 +5,51 @@ Public Class Session
 
     Public Const Key As String = "REGISTRATION-KEY-PLACEHOLDER"
     Public Shared ReadOnly Folder As String = AppDomain.CurrentDomain.BaseDirectory
-    Private ReadOnly UI As Threading.Thread
+    ' One thread runs every start, the first to use the display, as the program's main thread does.
+    Private Shared ReadOnly Starts As New Concurrent.BlockingCollection(Of String())
+    Private Shared ReadOnly Ended As New Threading.AutoResetEvent(False)
+    ' Under Mono a message loop may wait for a display event after its last window closed; a call
+    ' on this control wakes it.
+    Private Shared Waker As Control
+
+    Shared Sub New()
+        Dim ready As New Threading.ManualResetEvent(False)
+        Dim control As Control = Nothing
+        Dim ui As New Threading.Thread(Sub()
+                                           control = New Control()
+                                           control.CreateControl()
+                                           ready.Set()
+                                           For Each args As String() In Starts.GetConsumingEnumerable()
+                                               ' Each start gets its own My.Application and My.Forms, as a new process does.
+                                               For Each name As String In {"m_AppObjectProvider", "m_MyFormsObjectProvider"}
+                                                   Dim provider As Reflection.FieldInfo = GetType(Global.ezXtract.My.MyApplication).Assembly.GetType("ezXtract.My.MyProject").GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+                                                   provider.FieldType.GetField("m_ThreadStaticValue", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, Nothing)
+                                               Next
+                                               Global.ezXtract.My.MyApplication.Main(args)
+                                               Ended.Set()
+                                           Next
+                                       End Sub) With {.IsBackground = True}
+        ui.SetApartmentState(Threading.ApartmentState.STA)
+        ui.Start()
+        ready.WaitOne()
+        Waker = control
+    End Sub
 
     Public Sub New(ByVal ParamArray args() As String)
-        Global.ezXtract.My.Settings.Reset()
-        File.Delete(Path.Combine(Folder, "Log.txt"))
-        UI = New Threading.Thread(Sub() Global.ezXtract.My.MyApplication.Main(args))
-        UI.SetApartmentState(Threading.ApartmentState.STA)
-        UI.Start()
+        Me.New(True, args)
     End Sub
+
+    ' With reset False the settings of the previous start are kept, as for a second start.
+    Public Sub New(ByVal reset As Boolean, ByVal ParamArray args() As String)
+        If reset Then Global.ezXtract.My.Settings.Reset()
+        File.Delete(Path.Combine(Folder, "Log.txt"))
+        Starts.Add(args)
+    End Sub
+
+    ' The open windows of the program and its message and folder boxes.
+    Public Shared Function Windows() As IEnumerable(Of Form)
+        Return Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Assembly Is GetType(frmMain).Assembly OrElse {"MessageBoxForm", "DialogForm"}.Contains(f.GetType().Name)).ToList()
+    End Function
 
     ' Waits for a shown window of the program that fits.
     Public Shared Function WaitFor(Of T As Form)(Optional ByVal fits As Func(Of T, Boolean) = Nothing) As T
@@ -55,6 +91,15 @@ Public Class Session
         Return form.Invoke(f)
     End Function
 
+    ' Waits for a state that the window reaches through the display's events.
+    Public Shared Sub Until(ByVal form As Form, ByVal reached As Func(Of Boolean))
+        Dim until As Date = Now.AddSeconds(20)
+        Do Until Read(form, reached)
+            If Now > until Then Throw New TimeoutException()
+            Threading.Thread.Sleep(100)
+        Loop
+    End Sub
+
     Public Shared Sub [Do](ByVal form As Form, ByVal a As Action)
         form.Invoke(a)
     End Sub
@@ -66,10 +111,12 @@ Public Class Session
         Click(dialog, dialog.btnOK)
     End Sub
 
-    ' The main window, once it is shown with no other window of the program open.
+    ' The main window, once it is shown with no other window of the program open and the step that
+    ' closed the last dialog has ended: a second call on its thread runs after that step.
     Public Function Main() As frmMain
-        Dim form As frmMain = WaitFor(Of frmMain)(Function(f) Application.OpenForms.Count = 1)
-        [Do](form, Sub() Application.DoEvents())
+        Dim form As frmMain = WaitFor(Of frmMain)(Function(f) Windows().Count() = 1)
+        [Do](form, Sub() form.Update())
+        [Do](form, Sub() form.Update())
         Return form
     End Function
 
@@ -81,10 +128,84 @@ Public Class Session
         Return s
     End Function
 
+    ' Drops files and folders on the list.
+    Public Shared Sub Drop(ByVal main As frmMain, ByVal ParamArray paths() As String)
+        Dim e As New DragEventArgs(New DataObject(DataFormats.FileDrop, paths), 0, 0, 0, DragDropEffects.All, DragDropEffects.All)
+        [Do](main, Sub() Raise(main.ltvFiles, "OnDragDrop", e))
+    End Sub
+
+    Public Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
+        target.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {e})
+    End Sub
+
+    Public Shared Function Rows(ByVal main As frmMain) As String()
+        Return Read(main, Function() main.ltvFiles.Items.Cast(Of ListViewItem)().Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(x) x.Text))).ToArray())
+    End Function
+
+    Public Shared Function LogText(ByVal main As frmMain) As String
+        Return Read(main, Function() main.txbLog.Text)
+    End Function
+
+    ' Chooses the folder in the folder dialog and clicks OK, or Cancel when it is Nothing.
+    Public Shared Sub ChooseFolder(ByVal folder As String)
+        Dim dialog As Form = WaitFor(Of Form)(Function(f) f.GetType().Name = "DialogForm")
+        Dim fields As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Dim browser As FolderBrowserDialog = Read(dialog, Function() dialog.GetType().GetField("owner", fields).GetValue(dialog))
+        If folder IsNot Nothing Then
+            ' Opens My Computer, then the file system's root and each folder down the path, and selects the last.
+            Dim tree As TreeView = GetType(FolderBrowserDialog).GetField("folderBrowserTreeView", fields).GetValue(browser)
+            [Do](dialog, Sub()
+                             Dim node As TreeNode = tree.Nodes(0).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "My Computer")
+                             node.Expand()
+                             node = node.Nodes.Cast(Of TreeNode)().First(Function(n) "/".Equals(n.Tag?.ToString()))
+                             For Each part As String In folder.Split({"/"c}, StringSplitOptions.RemoveEmptyEntries)
+                                 node.Expand()
+                                 node = node.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = part)
+                             Next
+                             tree.SelectedNode = node
+                         End Sub)
+        End If
+        Click(dialog, GetType(FolderBrowserDialog).GetField(If(folder Is Nothing, "cancelButton", "okButton"), fields).GetValue(browser))
+    End Sub
+
+    Public Shared Function NewFolder() As String
+        Dim folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Directory.CreateDirectory(folder)
+        Return folder
+    End Function
+
+    ' Makes an archive holding NAME-a.txt and NAME-b.txt, NAME being the file name up to its first dot.
+    Public Shared Function MakeArchive(ByVal folder As String, ByVal name As String, Optional ByVal password As String = "") As String
+        Dim source As String = NewFolder()
+        Dim base As String = name.Split("."c)(0)
+        File.WriteAllText(Path.Combine(source, base & "-a.txt"), "a")
+        File.WriteAllText(Path.Combine(source, base & "-b.txt"), "b")
+        Dim info As New ProcessStartInfo("7z", String.Format("a {0} ""{1}"" ""{2}-a.txt"" ""{2}-b.txt""", If(password = "", "", "-p" & password), Path.Combine(folder, name), base))
+        info.WorkingDirectory = source
+        info.UseShellExecute = False
+        info.RedirectStandardOutput = True
+        Dim p As Process = Process.Start(info)
+        p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return Path.Combine(folder, name)
+    End Function
+
+    ' Closes what a test left open, the main window last, and waits for the program to end.
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
-            If TypeOf f Is frmMain Then f.BeginInvoke(New MethodInvoker(AddressOf f.Close))
-        Next
-        UI.Join(20000)
+        Do
+            Try
+                Dim open As Form = Windows().LastOrDefault(Function(f) Not TypeOf f Is frmRegister)
+                ' A window in the tray is shown again first, as a hidden one does not close.
+                If open IsNot Nothing Then
+                    open.BeginInvoke(Sub()
+                                         open.Visible = True
+                                         open.Close()
+                                     End Sub)
+                Else
+                    Waker.BeginInvoke(New MethodInvoker(Sub() Waker.Update()))
+                End If
+            Catch ex As InvalidOperationException
+            End Try
+        Loop Until Ended.WaitOne(500)
     End Sub
 End Class
