@@ -114,8 +114,7 @@ Public Class JobTests
             Assert.Single(Session.Rows(main))
             Session.Click(main, main.mniBrowse)
             Session.ChooseFolder(chosen)
-            s.Main()
-            Assert.True(File.Exists(Path.Combine(chosen, "one-a.txt")))
+            Session.Until(main, Function() File.Exists(Path.Combine(chosen, "one-a.txt")))
         End Using
     End Sub
 
@@ -177,8 +176,7 @@ Public Class JobTests
                                     options.ckbStartWithWindows.Checked = True
                                 End Sub)
             Session.Click(options, options.btnOK)
-            s.Main()
-            Assert.True(Session.Read(main, Function() main.TopMost AndAlso Not main.mniCheckForUpdatesOnStartup.Checked))
+            Session.Until(main, Function() main.TopMost AndAlso Not main.mniCheckForUpdatesOnStartup.Checked)
             Assert.Equal(80, Global.ezXtract.My.Settings.optOpacity)
             Assert.False(Global.ezXtract.My.Settings.optUpdate)
             Dim run As String = "SOFTWARE\Microsoft\Windows\CurrentVersion\Run"

@@ -111,10 +111,11 @@ Public Class Session
         Click(dialog, dialog.btnOK)
     End Sub
 
-    ' The main window, once it is shown with no other window of the program open and the step that
-    ' closed the last dialog has ended: a second call on its thread runs after that step.
+    ' The main window, once its Load has ended (its caption is set after the last dialog of Load)
+    ' with no other window of the program open, and the step that closed the last dialog has
+    ' ended: a second call on its thread runs after that step.
     Public Function Main() As frmMain
-        Dim form As frmMain = WaitFor(Of frmMain)(Function(f) Windows().Count() = 1)
+        Dim form As frmMain = WaitFor(Of frmMain)(Function(f) f.Text <> "" AndAlso Windows().Count() = 1)
         [Do](form, Sub() form.Update())
         [Do](form, Sub() form.Update())
         Return form
