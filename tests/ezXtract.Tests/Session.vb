@@ -193,6 +193,7 @@ Public Class Session
 
     ' Closes what a test left open, the main window last, and waits for the program to end.
     Public Sub Dispose() Implements IDisposable.Dispose
+        Dim until As Date = Now.AddSeconds(30)
         Do
             Try
                 Dim open As Form = Windows().LastOrDefault(Function(f) Not TypeOf f Is frmRegister)
@@ -207,6 +208,6 @@ Public Class Session
                 End If
             Catch ex As InvalidOperationException
             End Try
-        Loop Until Ended.WaitOne(500)
+        Loop Until Ended.WaitOne(500) OrElse Now > until
     End Sub
 End Class

@@ -14,7 +14,17 @@ Public Class UpdateServerProcess
         listener.Stop()
         Server = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" ""{1}"" {2}", Path.Combine(Session.Folder, "UpdateServer.exe"), Folder, port)) With {.UseShellExecute = False})
         Net.WebRequest.DefaultWebProxy = New Net.WebProxy("127.0.0.1", port)
-        Threading.Thread.Sleep(1000)
+        ' Waits until the server takes connections.
+        For tries As Integer = 1 To 100
+            Try
+                Using client As New Net.WebClient() With {.Proxy = Nothing}
+                    client.DownloadString("http://127.0.0.1:" & port & "/version.html")
+                End Using
+                Exit For
+            Catch ex As Net.WebException
+                Threading.Thread.Sleep(200)
+            End Try
+        Next
     End Sub
 
     Public Sub Serve(ByVal version As String)
