@@ -51,13 +51,15 @@ Public Class Session
         Return Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Assembly Is GetType(frmMain).Assembly OrElse {"MessageBoxForm", "DialogForm"}.Contains(f.GetType().Name)).ToList()
     End Function
 
-    ' Waits for a shown window of the program that fits.
+    ' Waits for a shown window of the program that fits, once calls on it go to the program's
+    ' thread: Mono records that thread a moment after the handle exists, and until then a call
+    ' runs on the test's own thread, in the middle of the window's Load.
     Public Shared Function WaitFor(Of T As Form)(Optional ByVal fits As Func(Of T, Boolean) = Nothing) As T
         Dim until As Date = Now.AddSeconds(30)
         Do
             Try
                 For Each f As T In Application.OpenForms.OfType(Of T)()
-                    If f.Visible AndAlso (fits Is Nothing OrElse fits(f)) Then Return f
+                    If f.Visible AndAlso f.InvokeRequired AndAlso (fits Is Nothing OrElse fits(f)) Then Return f
                 Next
             Catch ex As InvalidOperationException
             End Try
