@@ -22,9 +22,11 @@ Module modPubDefs
         Dim regkey As RegistryKey
         regkey = keys.CreateSubKey([extension])
         regkey.SetValue("", name, RegistryValueKind.String)
+        regkey.Close()
 
         regkey = keys.CreateSubKey(name)
         regkey.SetValue("", description)
+        regkey.Close()
 
         ' An empty or Nothing iconPath writes no DefaultIcon key.
         If iconPath = "" Then
@@ -35,11 +37,13 @@ Module modPubDefs
             ' The ",-N" form names icon resource N inside the file, e.g. "app.exe,-101" for
             ' iconPath "101".
             regkey.SetValue("", applicationPath & ",-" & iconPath, RegistryValueKind.String)
+            regkey.Close()
         End If
 
         regkey = keys.CreateSubKey(name & "\shell\Open\command")
-        ' The quotes around %l keep a path with spaces as one argument.
-        regkey.SetValue("", applicationPath & " ""%l"" ", RegistryValueKind.String)
+        ' The quotes around the program and %l keep a path with spaces as one argument.
+        regkey.SetValue("", """" & applicationPath & """ ""%l"" ", RegistryValueKind.String)
+        regkey.Close()
 
         keys = Nothing
 
@@ -50,6 +54,7 @@ Module modPubDefs
         If (Not (regkey) Is Nothing) AndAlso Not (regkey.GetValue("Progid") Is Nothing) Then
             regkey.DeleteValue("Progid")
         End If
+        If Not regkey Is Nothing Then regkey.Close()
         regUser = Nothing
     End Sub
 
@@ -61,7 +66,7 @@ Module modPubDefs
             ' only place it is stored.
             Dim name As String = CType(fileAlias.GetValue(""), String)
             keys.DeleteSubKeyTree([extension])
-            If Not (keys.OpenSubKey(name) Is Nothing) Then
+            If Not name Is Nothing AndAlso Not (keys.OpenSubKey(name) Is Nothing) Then
                 keys.DeleteSubKeyTree(name)
             End If
         End If
@@ -75,8 +80,10 @@ Module modPubDefs
         regkey = key.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run")
         With regkey
             If ApplicationPath = .GetValue(AppName) Then
+                .Close()
                 Return True
             End If
+            .Close()
         End With
         key = Nothing
         Return False

@@ -197,7 +197,7 @@ Public Class JobTests
             Session.Click(main, main.mniAssociateSupportedFiles)
             Assert.Equal(16, Session.LogText(main).Split(vbLf).Count(Function(l) l.StartsWith("Associating: ") AndAlso l.EndsWith(" ... Done!" & vbCr)))
             Assert.Equal("ezXtract.7z", Microsoft.Win32.Registry.ClassesRoot.OpenSubKey(".7z").GetValue(""))
-            Assert.NotNull(Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("ezXtract.7z\shell\Open\command"))
+            Assert.Equal("""" & AppFullPath & """ ""%l"" ", Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("ezXtract.7z\shell\Open\command").GetValue(""))
             Session.Click(main, main.mniDeassociateSupportedFiles)
             Assert.Equal(16, Session.LogText(main).Split(vbLf).Count(Function(l) l.StartsWith("Deassociating: ") AndAlso l.EndsWith(" ... Done!" & vbCr)))
             Assert.Null(Microsoft.Win32.Registry.ClassesRoot.OpenSubKey(".7z"))
