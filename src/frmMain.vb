@@ -239,7 +239,7 @@ Public Class frmMain
 
     Private Sub LoadFileTypes()
         '[FileType("EXTENSION")] = Text("Description") & Text("Type")
-        FileTypes = New Hashtable()
+        FileTypes = New Hashtable(StringComparer.OrdinalIgnoreCase)
 
         Dim strFileTypes As String = My.Resources.FileTypes
         ' Lines are split on CR only. The Trim below drops the LF left at the start of each
@@ -262,8 +262,8 @@ Public Class frmMain
                 .IconPath = arrFileType(5)
             End With
             ' The key keeps the leading dot, e.g. ".zip", to match the lookup in AddArchive.
-            ' Hashtable.Add throws on a repeated extension, and the default comparer is
-            ' case-sensitive.
+            ' Hashtable.Add throws on a repeated extension, and extensions are compared ignoring
+            ' case.
             FileTypes.Add(FileType.Extension, FileType)
         Next
 

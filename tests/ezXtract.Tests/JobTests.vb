@@ -45,6 +45,8 @@ Public Class JobTests
             Assert.Contains("Adding: " & zip & " ... Already Exists!", Session.LogText(main))
             Assert.Equal("2 Files - 1 Selected", Session.Read(main, Function() main.tslCount.Text))
             Assert.True(Session.Read(main, Function() main.ltvFiles.Items(zip).Selected))
+            Session.Drop(main, Session.MakeArchive(inner, "THREE.ZIP"))
+            Assert.Equal("THREE|ZIP Archive|" & inner, Session.Rows(main).Last())
         End Using
     End Sub
 
