@@ -181,7 +181,7 @@ Public Class frmMain
     End Sub
 
     Private Sub mniExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mniExit.Click
-        End
+        Application.Exit()
     End Sub
 
     Private Sub mniAssociateSupportedFiles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mniAssociateSupportedFiles.Click

@@ -75,11 +75,14 @@ Public Class ProcessTests
     End Sub
 
     <Fact>
-    Public Sub J20_ExitEndsTheProgram()
+    Public Sub J20_ExitEndsTheProgramAndSavesTheLog()
+        Dim log As String = Path.Combine(Session.Folder, "Log.txt")
+        Dim saved As Long = If(File.Exists(log), New FileInfo(log).Length, 0)
         Using p As Process = Start(Session.NewFolder())
             Register()
             Keys(Window(MainWindow), "", "ctrl+x")
             Assert.True(p.WaitForExit(20000))
         End Using
+        Assert.Contains("Started at: ", File.ReadAllText(log).Substring(CInt(saved)))
     End Sub
 End Class
