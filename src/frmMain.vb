@@ -466,6 +466,8 @@ Public Class frmMain
 
         Exit Sub
 ErrHandler:
+        If Not objStreamReader Is Nothing Then objStreamReader.Close()
+        If Not objResponse Is Nothing Then objResponse.Close()
         Log(" ... Failed!", False)
         Log("Error: " & Err.Description, False)
     End Sub
