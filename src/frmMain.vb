@@ -509,6 +509,7 @@ ErrHandler:
         End If
 
         extractor.ExtractArchive(Path)
+        extractor.Dispose()
 
         ' Removal happens only after extraction returned. A failure jumps past it and the row
         ' stays in the list.
@@ -520,6 +521,7 @@ ErrHandler:
         Log(" ... Done!", False)
         Exit Sub
 ErrHandler:
+        If Not extractor Is Nothing Then extractor.Dispose()
         Log(" ... Failed!", False)
         Log("Error: " & Err.Description, False)
     End Sub

@@ -1,6 +1,7 @@
 ' Stand-in for the SevenZip library, which drives the Windows 7z.dll. Only the members that
 ' ezXtract calls are here, and the extraction itself is handed to the 7z program of p7zip-full.
 Public Class SevenZipExtractor
+    Implements IDisposable
     Private Shared LibraryPath As String
     Private ReadOnly ArchiveFullName As String
     Private ReadOnly Password As String
@@ -37,6 +38,10 @@ Public Class SevenZipExtractor
                 Throw New IO.IOException(If(errors.Result.Trim() <> "", errors.Result, output).Trim())
             End If
         End Using
+    End Sub
+
+    ' Nothing is held open between calls: 7z opens and closes the archive itself.
+    Public Sub Dispose() Implements IDisposable.Dispose
     End Sub
 
     ' ezXtract builds Windows-style paths ("folder\name").
