@@ -187,12 +187,12 @@ Public Class frmMain
     Private Sub mniAssociateSupportedFiles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mniAssociateSupportedFiles.Click
         AssociateFileTypes()
         ' Called once after all extensions are processed, not per extension.
-        SHChangeNotify(&H8000000, 0, CType(0, IntPtr), CType(0, IntPtr))
+        SHChangeNotify(SHCNE_ASSOCCHANGED, SHCNF_IDLIST, IntPtr.Zero, IntPtr.Zero)
     End Sub
 
     Private Sub mniDeassociateSupportedFiles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mniDeassociateSupportedFiles.Click
         DeassociateFileTypes()
-        SHChangeNotify(&H8000000, 0, IntPtr.Zero, IntPtr.Zero)
+        SHChangeNotify(SHCNE_ASSOCCHANGED, SHCNF_IDLIST, IntPtr.Zero, IntPtr.Zero)
     End Sub
 
     Private Sub picBanner_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picBanner.Click
