@@ -1,5 +1,5 @@
 Public NotInheritable Class frmUpdate
-    Private Sub frmAbout_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmUpdate_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         'Set the text with assembly informations
         Me.Text = String.Format("Update for {0} ({1})", My.Application.Info.Description, My.Application.Info.AssemblyName)
