@@ -225,15 +225,9 @@ Public Class frmMain
     End Sub
 
     Private Sub ApplyOptions()
-        Dim tOpacity As Double
-        Dim tAlwaysTop As Boolean
-
         ' The setting is a percentage, so 85 becomes 0.85.
-        tOpacity = CDbl(My.Settings.optOpacity) / 100
-        tAlwaysTop = My.Settings.optAlwaysOnTop
-
-        Me.Opacity = tOpacity
-        Me.TopMost = tAlwaysTop
+        Me.Opacity = My.Settings.optOpacity / 100
+        Me.TopMost = My.Settings.optAlwaysOnTop
         mniCheckForUpdatesOnStartup.Checked = My.Settings.optUpdate
     End Sub
 
