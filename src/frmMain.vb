@@ -311,8 +311,7 @@ Public Class frmMain
     Private Sub SaveLog()
         ' Appends to Log.txt beside the executable, followed by a line of 50 dashes. The box is
         ' cleared afterwards so the same text is not written twice.
-        Dim strAppFullPath As String = AppPath & "Log.txt"
-        Dim SW As StreamWriter = New StreamWriter(strAppFullPath, True)
+        Dim SW As StreamWriter = New StreamWriter(AppPath & "Log.txt", True)
         SW.WriteLine(txbLog.Text)
         SW.WriteLine(New String("-", 50))
         SW.Flush()
