@@ -51,7 +51,7 @@ Partial Class frmMain
         Me.clhName = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
         Me.clhType = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
         Me.clhPath = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
-        Me.ttlpMain = New System.Windows.Forms.TableLayoutPanel()
+        Me.tlpMain = New System.Windows.Forms.TableLayoutPanel()
         Me.gpbButtons = New System.Windows.Forms.GroupBox()
         Me.btnClearSelected = New System.Windows.Forms.Button()
         Me.btnPath = New System.Windows.Forms.Button()
@@ -63,7 +63,7 @@ Partial Class frmMain
         Me.fbdMain = New System.Windows.Forms.FolderBrowserDialog()
         Me.stsMain.SuspendLayout()
         Me.mnsMain.SuspendLayout()
-        Me.ttlpMain.SuspendLayout()
+        Me.tlpMain.SuspendLayout()
         Me.gpbButtons.SuspendLayout()
         CType(Me.picBanner, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -262,24 +262,24 @@ Partial Class frmMain
         Me.clhPath.Text = "Path"
         Me.clhPath.Width = 292
         '
-        'ttlpMain
+        'tlpMain
         '
-        Me.ttlpMain.ColumnCount = 1
-        Me.ttlpMain.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
-        Me.ttlpMain.Controls.Add(Me.gpbButtons, 0, 2)
-        Me.ttlpMain.Controls.Add(Me.ltvFiles, 0, 1)
-        Me.ttlpMain.Controls.Add(Me.txbLog, 0, 3)
-        Me.ttlpMain.Controls.Add(Me.picBanner, 0, 0)
-        Me.ttlpMain.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.ttlpMain.Location = New System.Drawing.Point(0, 24)
-        Me.ttlpMain.Name = "ttlpMain"
-        Me.ttlpMain.RowCount = 4
-        Me.ttlpMain.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 76.0!))
-        Me.ttlpMain.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
-        Me.ttlpMain.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 89.0!))
-        Me.ttlpMain.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 91.0!))
-        Me.ttlpMain.Size = New System.Drawing.Size(671, 405)
-        Me.ttlpMain.TabIndex = 4
+        Me.tlpMain.ColumnCount = 1
+        Me.tlpMain.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.tlpMain.Controls.Add(Me.gpbButtons, 0, 2)
+        Me.tlpMain.Controls.Add(Me.ltvFiles, 0, 1)
+        Me.tlpMain.Controls.Add(Me.txbLog, 0, 3)
+        Me.tlpMain.Controls.Add(Me.picBanner, 0, 0)
+        Me.tlpMain.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.tlpMain.Location = New System.Drawing.Point(0, 24)
+        Me.tlpMain.Name = "tlpMain"
+        Me.tlpMain.RowCount = 4
+        Me.tlpMain.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 76.0!))
+        Me.tlpMain.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.tlpMain.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 89.0!))
+        Me.tlpMain.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 91.0!))
+        Me.tlpMain.Size = New System.Drawing.Size(671, 405)
+        Me.tlpMain.TabIndex = 4
         '
         'gpbButtons
         '
@@ -369,7 +369,7 @@ Partial Class frmMain
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(671, 451)
-        Me.Controls.Add(Me.ttlpMain)
+        Me.Controls.Add(Me.tlpMain)
         Me.Controls.Add(Me.stsMain)
         Me.Controls.Add(Me.mnsMain)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
@@ -381,8 +381,8 @@ Partial Class frmMain
         Me.stsMain.PerformLayout()
         Me.mnsMain.ResumeLayout(False)
         Me.mnsMain.PerformLayout()
-        Me.ttlpMain.ResumeLayout(False)
-        Me.ttlpMain.PerformLayout()
+        Me.tlpMain.ResumeLayout(False)
+        Me.tlpMain.PerformLayout()
         Me.gpbButtons.ResumeLayout(False)
         Me.gpbButtons.PerformLayout()
         CType(Me.picBanner, System.ComponentModel.ISupportInitialize).EndInit()
@@ -402,7 +402,7 @@ Partial Class frmMain
     Friend WithEvents clhName As System.Windows.Forms.ColumnHeader
     Friend WithEvents clhType As System.Windows.Forms.ColumnHeader
     Friend WithEvents clhPath As System.Windows.Forms.ColumnHeader
-    Friend WithEvents ttlpMain As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents tlpMain As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents mniExtract As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents txbLog As System.Windows.Forms.TextBox
     Friend WithEvents tslCount As System.Windows.Forms.ToolStripStatusLabel
